@@ -1,0 +1,24 @@
+'Cliente del servicio web de timbrado (SOAP 1.1). La dirección del servicio está en App.config.
+Namespace stageTimbrado
+
+    <System.ServiceModel.ServiceContractAttribute([Namespace]:="http://tempuri.org/", ConfigurationName:="stageTimbrado.wsTimbradoSoap")> _
+    Public Interface wsTimbradoSoap
+
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/obtenerTimbrado", ReplyAction:="*"), _
+         System.ServiceModel.XmlSerializerFormatAttribute()> _
+        Function obtenerTimbrado(ByVal cfdi As String, ByVal usuario As String, ByVal password As String) As System.Xml.Linq.XElement
+    End Interface
+
+    Partial Public Class wsTimbradoSoapClient
+        Inherits System.ServiceModel.ClientBase(Of stageTimbrado.wsTimbradoSoap)
+        Implements stageTimbrado.wsTimbradoSoap
+
+        Public Sub New()
+            MyBase.New()
+        End Sub
+
+        Public Function obtenerTimbrado(ByVal cfdi As String, ByVal usuario As String, ByVal password As String) As System.Xml.Linq.XElement Implements stageTimbrado.wsTimbradoSoap.obtenerTimbrado
+            Return MyBase.Channel.obtenerTimbrado(cfdi, usuario, password)
+        End Function
+    End Class
+End Namespace

@@ -1,0 +1,46 @@
+Imports System.IO
+Imports Xunit
+
+' Las pruebas pulsan los botones de Form1 como el usuario.
+Public Class Form1Tests
+
+    Private Shared Function Buscar(Of T As Control)(forma As Form, nombre As String) As T
+        Return CType(forma.Controls.Find(nombre, True).Single(), T)
+    End Function
+
+    ' Pulsa el botón "..." y elige la ruta en el diálogo de Mono, que es un formulario abierto.
+    Private Shared Sub Cargar(forma As Form1, boton As String, ruta As String)
+        Dim temporizador As New Timer() With {.Interval = 100}
+        AddHandler temporizador.Tick,
+            Sub()
+                Dim dialogo As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot forma)
+                If dialogo Is Nothing Then Return
+                temporizador.Stop()
+                dialogo.Controls.OfType(Of ComboBox)().Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
+                dialogo.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Open").PerformClick()
+            End Sub
+        ' Si la carpeta que recuerda el diálogo de Mono ya no existe, abre el Escritorio, que debe existir.
+        Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
+        temporizador.Start()
+        Buscar(Of Button)(forma, boton).PerformClick()
+    End Sub
+
+    Private Shared Function Archivo(contenido As String) As String
+        Dim ruta As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString() & ".xml")
+        File.WriteAllText(ruta, contenido)
+        Return ruta
+    End Function
+
+    Private Const CFDI As String = "<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/3"" Sello=""abc123"" Total=""116.00"" />"
+
+    <Fact>
+    Public Sub CargarSolicitudMuestraRutaYContenido()
+        Dim ruta As String = Archivo(CFDI)
+        Using forma As New Form1()
+            forma.Show()
+            Cargar(forma, "uxCargarSolicitudButton", ruta)
+            Assert.Equal(ruta, Buscar(Of TextBox)(forma, "uxRutaArchivoSolicitudTextBox").Text)
+            Assert.Equal(CFDI, Buscar(Of TextBox)(forma, "uxContenidoSolicitudTextBox").Text)
+        End Using
+    End Sub
+End Class
