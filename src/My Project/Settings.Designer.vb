@@ -1,6 +1,7 @@
 Namespace My
 
-    'La cuenta que se envía al servicio de timbrado en cada llamada; sus valores están en App.config.
+    'La cuenta que se envía al servicio de timbrado en cada llamada; sus valores están en App.config,
+    'y los predeterminados son los mismos.
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
 
@@ -12,14 +13,16 @@ Namespace My
             End Get
         End Property
 
-        <Global.System.Configuration.ApplicationScopedSettingAttribute()> _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("demo")> _
         Public ReadOnly Property usuario() As String
             Get
                 Return CType(Me("usuario"), String)
             End Get
         End Property
 
-        <Global.System.Configuration.ApplicationScopedSettingAttribute()> _
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("demo")> _
         Public ReadOnly Property password() As String
             Get
                 Return CType(Me("password"), String)
