@@ -1,8 +1,13 @@
 Imports System.IO
 Imports Xunit
 
-' Las pruebas pulsan los botones de Form1 como el usuario.
+' Las pruebas pulsan los botones de Form1 como el usuario, con el sustituto del servicio
+' de timbrado de stubs/ atendiendo en la dirección de App.config.
 Public Class Form1Tests
+
+    Shared Sub New()
+        ServicioTimbrado.Iniciar()
+    End Sub
 
     Private Shared Function Buscar(Of T As Control)(forma As Form, nombre As String) As T
         Return CType(forma.Controls.Find(nombre, True).Single(), T)
@@ -41,6 +46,30 @@ Public Class Form1Tests
             Cargar(forma, "uxCargarSolicitudButton", ruta)
             Assert.Equal(ruta, Buscar(Of TextBox)(forma, "uxRutaArchivoSolicitudTextBox").Text)
             Assert.Equal(CFDI, Buscar(Of TextBox)(forma, "uxContenidoSolicitudTextBox").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnviarSolicitudMuestraElComprobanteTimbrado()
+        Using forma As New Form1()
+            forma.Show()
+            Cargar(forma, "uxCargarSolicitudButton", Archivo(CFDI))
+            Buscar(Of Button)(forma, "uxEnviarSolicitudButton").PerformClick()
+            Dim respuesta As XElement = XElement.Parse(Buscar(Of TextBox)(forma, "uxRespuestaSolicitudTextBox").Text)
+            Assert.Equal("true", respuesta.Attribute("esValido").Value)
+            Dim timbre As XElement = respuesta.Descendants(XNamespace.Get("http://www.sat.gob.mx/TimbreFiscalDigital") + "TimbreFiscalDigital").Single()
+            Assert.True(Guid.TryParse(timbre.Attribute("UUID").Value, Nothing))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnviarSinArchivoMuestraLosErrores()
+        Using forma As New Form1()
+            forma.Show()
+            Buscar(Of Button)(forma, "uxEnviarSolicitudButton").PerformClick()
+            Dim respuesta As XElement = XElement.Parse(Buscar(Of TextBox)(forma, "uxRespuestaSolicitudTextBox").Text)
+            Assert.Equal("false", respuesta.Attribute("esValido").Value)
+            Assert.NotEmpty(respuesta.Element("errores").Elements())
         End Using
     End Sub
 End Class
