@@ -50,4 +50,26 @@ Public Class Form1
             End Using
         End If
     End Sub
+
+    Private Sub uxCargarCancelacionButton_Click(sender As Object, e As EventArgs) Handles uxCargarCancelacionButton.Click
+        If uxCancelacionOpenFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            uxRutaCancelacionTextBox.Text = uxCancelacionOpenFileDialog.FileName
+            Using sr As New StreamReader(uxRutaCancelacionTextBox.Text)
+                uxContenidoCancelacionTextBox.Text = sr.ReadToEnd()
+            End Using
+        End If
+    End Sub
+
+    Private Sub uxEnviarCancelacionButton_Click(sender As Object, e As EventArgs) Handles uxEnviarCancelacionButton.Click
+        Try
+            Dim ws As New wsTimbradoSoapClient()
+            ws.Open()
+            Dim respuesta As XElement = ws.cancelarTimbrado(uxContenidoCancelacionTextBox.Text.Trim(), My.Settings.usuario, My.Settings.password)
+            ws.Close()
+
+            uxRespuestaCancelacionTextBox.Text = respuesta.ToString()
+        Catch ex As Exception
+            MessageBox.Show(String.Format("Error al enviar la solicitud de cancelación: {0}{1}{0}{2}", Environment.NewLine, ex.Message, ex.StackTrace), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
 End Class

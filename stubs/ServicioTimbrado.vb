@@ -1,7 +1,7 @@
 ' Sustituto (stand-in) del servicio web externo de timbrado, que aquí no se puede tener.
-' Escucha con HttpListener en la dirección del endpoint de App.config y contesta la llamada
-' SOAP 1.1 obtenerTimbrado haciendo el trabajo con lo que recibe; el inicio de sesión del
-' servicio real no se reconstruye: acepta cualquier usuario y contraseña no vacíos.
+' Escucha con HttpListener en la dirección del endpoint de App.config y contesta las llamadas
+' SOAP 1.1 obtenerTimbrado y cancelarTimbrado haciendo el trabajo con lo que recibe; el inicio de
+' sesión del servicio real no se reconstruye: acepta cualquier usuario y contraseña no vacíos.
 Imports System.Configuration
 Imports System.IO
 Imports System.Net
@@ -15,8 +15,8 @@ Public Module ServicioTimbrado
     Private ReadOnly servicio As XNamespace = "http://tempuri.org/"
     Private ReadOnly tfd As XNamespace = "http://www.sat.gob.mx/TimbreFiscalDigital"
 
-    ' Los UUID que este servicio ha timbrado.
-    Private ReadOnly timbrados As New HashSet(Of String)
+    ' Los UUID que este servicio ha timbrado, y si ya se cancelaron.
+    Private ReadOnly timbrados As New Dictionary(Of String, Boolean)
 
     Public Sub Main()
         Iniciar()
@@ -56,27 +56,43 @@ Public Module ServicioTimbrado
         Loop
     End Sub
 
+    ' Valida la cuenta y el XML recibido; si no hay errores, timbra el CFDI o cancela los UUID.
     Private Function Responder(operacion As XElement) As XElement
         Dim errores As New List(Of String)
-        Dim resultado As New XElement("respuesta")
         If String.IsNullOrEmpty(CStr(operacion.Element(servicio + "usuario"))) OrElse String.IsNullOrEmpty(CStr(operacion.Element(servicio + "password"))) Then
             errores.Add("Usuario o contraseña vacíos.")
         End If
-        Dim comprobante As XElement = Nothing
+        Dim esCancelacion As Boolean = operacion.Name.LocalName = "cancelarTimbrado"
+        Dim documento As XElement = Nothing
         Try
-            comprobante = XElement.Parse(CStr(operacion.Element(servicio + "cfdi")))
-            If comprobante.Name.LocalName <> "Comprobante" Then
+            documento = XElement.Parse(CStr(operacion.Element(servicio + If(esCancelacion, "solicitud", "cfdi"))))
+        Catch ex As Xml.XmlException
+            errores.Add("El XML recibido no está bien formado: " & ex.Message)
+        End Try
+        Dim folios As New List(Of XElement)
+        If documento IsNot Nothing Then
+            folios.AddRange(documento.Descendants().Where(Function(d) d.Name.LocalName = "UUID"))
+            If esCancelacion AndAlso folios.Count = 0 Then
+                errores.Add("La solicitud no indica ningún UUID.")
+            ElseIf Not esCancelacion AndAlso documento.Name.LocalName <> "Comprobante" Then
                 errores.Add("El elemento raíz no es un Comprobante.")
             End If
-        Catch ex As Xml.XmlException
-            errores.Add("El CFDI no es un XML bien formado: " & ex.Message)
-        End Try
-
-        If errores.Count > 0 Then
-            resultado.Add(New XAttribute("esValido", "false"), New XElement("errores", errores.Select(Function(e) New XElement("error", e))))
-            Return resultado
         End If
 
+        If errores.Count > 0 Then
+            Return New XElement("respuesta", New XAttribute("esValido", "false"), New XElement("errores", errores.Select(Function(e) New XElement("error", e))))
+        End If
+        Dim respuesta As New XElement("respuesta", New XAttribute("esValido", "true"))
+        If esCancelacion Then
+            respuesta.Add(Cancelar(folios))
+        Else
+            respuesta.Add(Timbrar(documento))
+        End If
+        Return respuesta
+    End Function
+
+    ' Agrega al Complemento del comprobante un TimbreFiscalDigital con un UUID nuevo.
+    Private Function Timbrar(comprobante As XElement) As XElement
         Dim complemento As XElement = comprobante.Element(comprobante.Name.Namespace + "Complemento")
         If complemento Is Nothing Then
             complemento = New XElement(comprobante.Name.Namespace + "Complemento")
@@ -88,8 +104,22 @@ Public Module ServicioTimbrado
             New XAttribute("UUID", uuid),
             New XAttribute("FechaTimbrado", DateTime.Now.ToString("s")),
             New XAttribute("SelloCFD", If(CStr(comprobante.Attribute("Sello")), ""))))
-        timbrados.Add(uuid)
-        resultado.Add(New XAttribute("esValido", "true"), comprobante)
+        timbrados.Add(uuid, False)
+        Return comprobante
+    End Function
+
+    ' Estatus de cada UUID: 201 cancelado ahora, 202 cancelado antes, 205 no timbrado aquí.
+    Private Function Cancelar(folios As List(Of XElement)) As List(Of XElement)
+        Dim resultado As New List(Of XElement)
+        For Each folio As XElement In folios
+            Dim uuid As String = folio.Value.Trim().ToUpperInvariant()
+            Dim estatus As String = "205"
+            If timbrados.ContainsKey(uuid) Then
+                estatus = If(timbrados(uuid), "202", "201")
+                timbrados(uuid) = True
+            End If
+            resultado.Add(New XElement("Folio", New XAttribute("UUID", uuid), New XAttribute("EstatusUUID", estatus)))
+        Next
         Return resultado
     End Function
 End Module

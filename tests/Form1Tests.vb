@@ -63,6 +63,36 @@ Public Class Form1Tests
     End Sub
 
     <Fact>
+    Public Sub CargarCancelacionMuestraRutaYContenido()
+        Dim solicitud As String = "<Cancelacion><Folios><UUID>00000000-0000-0000-0000-000000000000</UUID></Folios></Cancelacion>"
+        Dim ruta As String = Archivo(solicitud)
+        Using forma As New Form1()
+            forma.Show()
+            Buscar(Of TabControl)(forma, "uxOperacionesTabControl").SelectedIndex = 1
+            Cargar(forma, "uxCargarCancelacionButton", ruta)
+            Assert.Equal(ruta, Buscar(Of TextBox)(forma, "uxRutaCancelacionTextBox").Text)
+            Assert.Equal(solicitud, Buscar(Of TextBox)(forma, "uxContenidoCancelacionTextBox").Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EnviarCancelacionDeUnCFDITimbradoLoCancela()
+        Using forma As New Form1()
+            forma.Show()
+            Cargar(forma, "uxCargarSolicitudButton", Archivo(CFDI))
+            Buscar(Of Button)(forma, "uxEnviarSolicitudButton").PerformClick()
+            Dim uuid As String = XElement.Parse(Buscar(Of TextBox)(forma, "uxRespuestaSolicitudTextBox").Text).Descendants().Attributes("UUID").Single().Value
+
+            Buscar(Of TabControl)(forma, "uxOperacionesTabControl").SelectedIndex = 1
+            Cargar(forma, "uxCargarCancelacionButton", Archivo("<Cancelacion><Folios><UUID>" & uuid & "</UUID></Folios></Cancelacion>"))
+            Buscar(Of Button)(forma, "uxEnviarCancelacionButton").PerformClick()
+            Dim folio As XElement = XElement.Parse(Buscar(Of TextBox)(forma, "uxRespuestaCancelacionTextBox").Text).Element("Folio")
+            Assert.Equal(uuid, folio.Attribute("UUID").Value)
+            Assert.Equal("201", folio.Attribute("EstatusUUID").Value)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub EnviarSinArchivoMuestraLosErrores()
         Using forma As New Form1()
             forma.Show()

@@ -7,6 +7,10 @@ Namespace stageTimbrado
         <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/obtenerTimbrado", ReplyAction:="*"), _
          System.ServiceModel.XmlSerializerFormatAttribute()> _
         Function obtenerTimbrado(ByVal cfdi As String, ByVal usuario As String, ByVal password As String) As System.Xml.Linq.XElement
+
+        <System.ServiceModel.OperationContractAttribute(Action:="http://tempuri.org/cancelarTimbrado", ReplyAction:="*"), _
+         System.ServiceModel.XmlSerializerFormatAttribute()> _
+        Function cancelarTimbrado(ByVal solicitud As String, ByVal usuario As String, ByVal password As String) As System.Xml.Linq.XElement
     End Interface
 
     Partial Public Class wsTimbradoSoapClient
@@ -19,6 +23,10 @@ Namespace stageTimbrado
 
         Public Function obtenerTimbrado(ByVal cfdi As String, ByVal usuario As String, ByVal password As String) As System.Xml.Linq.XElement Implements stageTimbrado.wsTimbradoSoap.obtenerTimbrado
             Return MyBase.Channel.obtenerTimbrado(cfdi, usuario, password)
+        End Function
+
+        Public Function cancelarTimbrado(ByVal solicitud As String, ByVal usuario As String, ByVal password As String) As System.Xml.Linq.XElement Implements stageTimbrado.wsTimbradoSoap.cancelarTimbrado
+            Return MyBase.Channel.cancelarTimbrado(solicitud, usuario, password)
         End Function
     End Class
 End Namespace
