@@ -70,13 +70,13 @@ Public Module ServicioTimbrado
             errores.Add("El XML recibido no está bien formado: " & ex.Message)
         End Try
         Dim folios As New List(Of XElement)
-        If documento IsNot Nothing Then
+        If documento IsNot Nothing AndAlso esCancelacion Then
             folios.AddRange(documento.Descendants().Where(Function(d) d.Name.LocalName = "UUID"))
-            If esCancelacion AndAlso folios.Count = 0 Then
+            If folios.Count = 0 Then
                 errores.Add("La solicitud no indica ningún UUID.")
-            ElseIf Not esCancelacion AndAlso documento.Name.LocalName <> "Comprobante" Then
-                errores.Add("El elemento raíz no es un Comprobante.")
             End If
+        ElseIf documento IsNot Nothing AndAlso documento.Name.LocalName <> "Comprobante" Then
+            errores.Add("El elemento raíz no es un Comprobante.")
         End If
 
         If errores.Count > 0 Then
