@@ -18,11 +18,14 @@ Public Class Form1Tests
         Dim temporizador As New Timer() With {.Interval = 100}
         AddHandler temporizador.Tick,
             Sub()
+                ' El diálogo entra en OpenForms antes de verse; hasta entonces su botón no se puede pulsar.
                 Dim dialogo As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot forma)
                 If dialogo Is Nothing Then Return
+                Dim abrir As Button = dialogo.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Open")
+                If Not abrir.CanSelect Then Return
                 temporizador.Stop()
                 dialogo.Controls.OfType(Of ComboBox)().Single(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = ruta
-                dialogo.Controls.OfType(Of Button)().Single(Function(b) b.Text = "Open").PerformClick()
+                abrir.PerformClick()
             End Sub
         ' Si la carpeta que recuerda el diálogo de Mono ya no existe, abre el Escritorio, que debe existir.
         Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory))
