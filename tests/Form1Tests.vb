@@ -41,14 +41,18 @@ Public Class Form1Tests
 
     Private Const CFDI As String = "<cfdi:Comprobante xmlns:cfdi=""http://www.sat.gob.mx/cfd/3"" Sello=""abc123"" Total=""116.00"" />"
 
-    <Fact>
-    Public Sub CargarSolicitudMuestraRutaYContenido()
-        Dim ruta As String = Archivo(CFDI)
+    ' El botón "..." de cada pestaña carga el archivo elegido y muestra su ruta y su contenido.
+    <Theory>
+    <InlineData(0, "uxCargarSolicitudButton", "uxRutaArchivoSolicitudTextBox", "uxContenidoSolicitudTextBox", CFDI)>
+    <InlineData(1, "uxCargarCancelacionButton", "uxRutaCancelacionTextBox", "uxContenidoCancelacionTextBox", "<Cancelacion><Folios><UUID>00000000-0000-0000-0000-000000000000</UUID></Folios></Cancelacion>")>
+    Public Sub CargarMuestraRutaYContenido(pestana As Integer, boton As String, rutaTextBox As String, contenidoTextBox As String, contenido As String)
+        Dim ruta As String = Archivo(contenido)
         Using forma As New Form1()
             forma.Show()
-            Cargar(forma, "uxCargarSolicitudButton", ruta)
-            Assert.Equal(ruta, Buscar(Of TextBox)(forma, "uxRutaArchivoSolicitudTextBox").Text)
-            Assert.Equal(CFDI, Buscar(Of TextBox)(forma, "uxContenidoSolicitudTextBox").Text)
+            Buscar(Of TabControl)(forma, "uxOperacionesTabControl").SelectedIndex = pestana
+            Cargar(forma, boton, ruta)
+            Assert.Equal(ruta, Buscar(Of TextBox)(forma, rutaTextBox).Text)
+            Assert.Equal(contenido, Buscar(Of TextBox)(forma, contenidoTextBox).Text)
         End Using
     End Sub
 
@@ -62,19 +66,6 @@ Public Class Form1Tests
             Assert.Equal("true", respuesta.Attribute("esValido").Value)
             Dim timbre As XElement = respuesta.Descendants(XNamespace.Get("http://www.sat.gob.mx/TimbreFiscalDigital") + "TimbreFiscalDigital").Single()
             Assert.True(Guid.TryParse(timbre.Attribute("UUID").Value, Nothing))
-        End Using
-    End Sub
-
-    <Fact>
-    Public Sub CargarCancelacionMuestraRutaYContenido()
-        Dim solicitud As String = "<Cancelacion><Folios><UUID>00000000-0000-0000-0000-000000000000</UUID></Folios></Cancelacion>"
-        Dim ruta As String = Archivo(solicitud)
-        Using forma As New Form1()
-            forma.Show()
-            Buscar(Of TabControl)(forma, "uxOperacionesTabControl").SelectedIndex = 1
-            Cargar(forma, "uxCargarCancelacionButton", ruta)
-            Assert.Equal(ruta, Buscar(Of TextBox)(forma, "uxRutaCancelacionTextBox").Text)
-            Assert.Equal(solicitud, Buscar(Of TextBox)(forma, "uxContenidoCancelacionTextBox").Text)
         End Using
     End Sub
 
