@@ -4,8 +4,9 @@ Imports PruebaSAT_VB.stageTimbrado
 Public Class Form1
 
     Private Sub uxEnviarSolicitudButton_Click(sender As Object, e As EventArgs) Handles uxEnviarSolicitudButton.Click
+        Dim ws As wsTimbradoSoapClient = Nothing
         Try
-            Dim ws As New wsTimbradoSoapClient()
+            ws = New wsTimbradoSoapClient()
             ws.Open()
             ' The file text is trimmed before sending, and the call blocks the form until the
             ' service answers.
@@ -25,10 +26,10 @@ Public Class Form1
                     mensajesError += error1.ToString()
                 Next
 
+                uxRespuestaSolicitudTextBox.Text = respuesta.ToString()
             End If
-
-            uxRespuestaSolicitudTextBox.Text = respuesta.ToString()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
             MessageBox.Show(String.Format("Error al enviar la solicitud: {0}{1}{0}{2}", Environment.NewLine, ex.Message, ex.StackTrace), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub
@@ -61,14 +62,16 @@ Public Class Form1
     End Sub
 
     Private Sub uxEnviarCancelacionButton_Click(sender As Object, e As EventArgs) Handles uxEnviarCancelacionButton.Click
+        Dim ws As wsTimbradoSoapClient = Nothing
         Try
-            Dim ws As New wsTimbradoSoapClient()
+            ws = New wsTimbradoSoapClient()
             ws.Open()
             Dim respuesta As XElement = ws.cancelarTimbrado(uxContenidoCancelacionTextBox.Text.Trim(), My.Settings.usuario, My.Settings.password)
             ws.Close()
 
             uxRespuestaCancelacionTextBox.Text = respuesta.ToString()
         Catch ex As Exception
+            If ws IsNot Nothing Then ws.Abort()
             MessageBox.Show(String.Format("Error al enviar la solicitud de cancelación: {0}{1}{0}{2}", Environment.NewLine, ex.Message, ex.StackTrace), "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
     End Sub

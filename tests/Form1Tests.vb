@@ -62,9 +62,9 @@ Public Class Form1Tests
             forma.Show()
             Cargar(forma, "uxCargarSolicitudButton", Archivo(CFDI))
             Buscar(Of Button)(forma, "uxEnviarSolicitudButton").PerformClick()
-            Dim respuesta As XElement = XElement.Parse(Buscar(Of TextBox)(forma, "uxRespuestaSolicitudTextBox").Text)
-            Assert.Equal("true", respuesta.Attribute("esValido").Value)
-            Dim timbre As XElement = respuesta.Descendants(XNamespace.Get("http://www.sat.gob.mx/TimbreFiscalDigital") + "TimbreFiscalDigital").Single()
+            Dim comprobante As XElement = XElement.Parse(Buscar(Of TextBox)(forma, "uxRespuestaSolicitudTextBox").Text)
+            Assert.Equal(XNamespace.Get("http://www.sat.gob.mx/cfd/3") + "Comprobante", comprobante.Name)
+            Dim timbre As XElement = comprobante.Descendants(XNamespace.Get("http://www.sat.gob.mx/TimbreFiscalDigital") + "TimbreFiscalDigital").Single()
             Assert.True(Guid.TryParse(timbre.Attribute("UUID").Value, Nothing))
         End Using
     End Sub
