@@ -22,8 +22,8 @@ Public Class Form1
             Else
                 Dim errores As IEnumerable(Of XNode) = respuesta.Element("errores").Nodes()
                 Dim mensajesError As String = String.Empty
-                For Each error1 As XNode In errores
-                    mensajesError += error1.ToString()
+                For Each nodoError As XNode In errores
+                    mensajesError += nodoError.ToString()
                 Next
 
                 uxRespuestaSolicitudTextBox.Text = respuesta.ToString()
